@@ -435,7 +435,10 @@ Partial Public Class scansione
         GreenPen.Dispose()
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        PanFirma.Visible = False
+        base.Enabled = True
+        GommaFI.Checked = False
     End Sub
 
     Private Sub Button4_Click(sender As System.Object, e As System.EventArgs) Handles SaveFoto.Click

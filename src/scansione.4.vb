@@ -716,4 +716,115 @@ Xloop:
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' Rimette ai valori del designer luminosità, contrasto e gamma: 1 la foto, 2 la firma.
+    ''' </summary>
+    Private Sub mettidefault(ByVal quale As Integer)
+        If quale = 1 Then
+            lumFoto.Value = 0 : contrFoto.Value = 20 : GammaFoto.Value = 20
+        Else
+            LumFirma.Value = 0 : ContrFirma.Value = 20 : GammaFirma.Value = 20
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Ricalcola dall'immagine non regolata quella con luminosità (-20..20), contrasto e gamma
+    ''' (20 = invariato). Il contrasto allarga o stringe i toni attorno a midratio.
+    ''' </summary>
+    Private Function regolaimmagine(ByVal origine As Image, ByVal lum As Integer, ByVal contr As Integer, ByVal gamma As Integer) As Image
+        If lum = 0 And contr = 20 And gamma = 20 Then Return origine
+        Dim c As Single = contr / 20
+        Dim t As Single = midratio * (1 - c) + lum / 50
+        Dim matrice As New Imaging.ColorMatrix(New Single()() { _
+            New Single() {c, 0, 0, 0, 0}, _
+            New Single() {0, c, 0, 0, 0}, _
+            New Single() {0, 0, c, 0, 0}, _
+            New Single() {0, 0, 0, 1, 0}, _
+            New Single() {t, t, t, 0, 1}})
+        Dim attributi As New Imaging.ImageAttributes()
+        attributi.SetColorMatrix(matrice)
+        attributi.SetGamma(20 / gamma)
+        Dim risultato As New Bitmap(origine.Width, origine.Height)
+        Using g As Graphics = Graphics.FromImage(risultato)
+            g.DrawImage(origine, New Rectangle(0, 0, risultato.Width, risultato.Height), 0, 0, origine.Width, origine.Height, GraphicsUnit.Pixel, attributi)
+        End Using
+        attributi.Dispose()
+        Return risultato
+    End Function
+
+    Private Sub regolafoto_Scroll(sender As System.Object, e As System.EventArgs) Handles lumFoto.Scroll, contrFoto.Scroll, GammaFoto.Scroll
+        If foto.Image Is Nothing Then Exit Sub
+        Dim prima As Image = foto2.Image
+        foto2.Image = regolaimmagine(foto.Image, lumFoto.Value, contrFoto.Value, GammaFoto.Value)
+        If Not prima Is Nothing AndAlso Not prima Is foto.Image AndAlso Not prima Is foto2.Image Then prima.Dispose()
+    End Sub
+
+    Private Sub regolafirma_Scroll(sender As System.Object, e As System.EventArgs) Handles LumFirma.Scroll, ContrFirma.Scroll, GammaFirma.Scroll
+        If firma.Image Is Nothing Then Exit Sub
+        Dim prima As Image = firma2.Image
+        firma2.Image = regolaimmagine(firma.Image, LumFirma.Value, ContrFirma.Value, GammaFirma.Value)
+        If Not prima Is Nothing AndAlso Not prima Is firma.Image AndAlso Not prima Is firma2.Image Then prima.Dispose()
+    End Sub
+
+    Private Sub PictGomma_MouseUp(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles PictGomma.MouseUp, FirmaGomma.MouseUp
+        drawOn = False
+    End Sub
+
+    Private Sub btnconfgfoto_Click(sender As System.Object, e As System.EventArgs) Handles btnconfgfoto.Click
+        ' La foto mostrata prende la copia cancellata e quella non regolata la copia cancellata non
+        ' regolata, così i cursori mossi dopo conservano le cancellature.
+        foto2.Image = New Bitmap(bmpCorrente)
+        foto.Image = New Bitmap(bmpCorrente2)
+        fotoPrimaGomma.Image = foto.Image
+        Call Button9_Click(sender, e)
+    End Sub
+
+    Private Sub Button9_Click(sender As System.Object, e As System.EventArgs) Handles Button9.Click
+        PanGomma.Visible = False
+        base.Enabled = True
+        GommaFo.Checked = False
+    End Sub
+
+    Private Sub btnconfgf_Click(sender As System.Object, e As System.EventArgs) Handles btnconfgf.Click
+        firma2.Image = New Bitmap(bmpCorrentef)
+        firma.Image = New Bitmap(bmpCorrentef2)
+        firmaprimagomma.Image = firma.Image
+        Call Button2_Click(sender, e)
+    End Sub
+
+    Private Sub PAT_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles PAT.CheckedChanged, ADR.CheckedChanged
+        ' PAT: cornici della firma (0) e della foto patente (1); ADR: la cornice quadrata CQC (2)
+        ' prende il posto della 1, e FotoCQC2 quello di foto2.
+        Dim patente As Boolean = PAT.Checked
+        DragRect(1).RectIsVisible = patente
+        DragRect(2).RectIsVisible = Not patente
+        foto2.Visible = patente
+        FotoCQC2.Visible = Not patente
+        checkPat.Visible = patente
+        unChekPat.Visible = Not patente
+        checkAdr.Visible = Not patente
+        unCheckAdr.Visible = patente
+        PanModFoto.Visible = patente And fotopresa.Text = "si"
+        PanModFirma.Visible = patente And firmapresa.Text = "si"
+        immagine.Invalidate()
+    End Sub
+
+    Private Sub unChekPat_Click(sender As System.Object, e As System.EventArgs) Handles unChekPat.Click
+        PAT.Checked = True
+    End Sub
+
+    Private Sub unCheckAdr_Click(sender As System.Object, e As System.EventArgs) Handles unCheckAdr.Click
+        ADR.Checked = True
+    End Sub
+
+    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
+        Me.Dispose()
+        End
+    End Sub
+
+    Private Sub Button12_Click(sender As System.Object, e As System.EventArgs) Handles Button12.Click
+        attesa2.Visible = False
+        base.Enabled = True
+    End Sub
 End Class
