@@ -18,7 +18,7 @@ Public NotInheritable Class frmsplash
         ' without a notice.
         Try
 
-            Dim URL As New System.Uri("http://www.weltevo.example/scans/file_vers.txt")
+            Dim URL As New System.Uri(If(System.Configuration.ConfigurationManager.AppSettings("UrlVersione"), "http://www.weltevo.example/scans/file_vers.txt"))
             MyWebClient.OpenRead(URL)
             Dim sr1 As StreamReader
             sr1 = New StreamReader(MyWebClient.OpenRead(URL))

@@ -22,7 +22,7 @@ Public Class msgeca
         AddHandler MyWebClient.DownloadProgressChanged, AddressOf MyWebClient_DownloadProgressChanged
 
         Try
-            Dim uri As New Uri("https://updates.example/GecaFuture/update/onlinefiles/setup.exe")
+            Dim uri As New Uri(If(System.Configuration.ConfigurationManager.AppSettings("UrlAggiornamento"), "https://updates.example/GecaFuture/update/onlinefiles/setup.exe"))
             MyWebClient.DownloadFileAsync(uri, fileaggiorna)
         Catch ex As Exception
             MessageBox.Show("Si è verificato un errore durante il download dell'aggiornamento. Riprovare.", "Errore Download", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
