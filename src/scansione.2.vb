@@ -243,6 +243,14 @@ L0:
 		End Select
 	End Sub
 
+	' Mono non adatta alla loro immagine i PictureBox AutoSize nascosti, come fa Windows: qui
+	' picDest e originale prendono la misura dell'immagine, che cofw e le inclinazioni leggono.
+	Private Sub scansione_Layout(sender As Object, e As LayoutEventArgs) Handles MyBase.Layout, base.Layout
+		For Each pb As PictureBox In {picDest, originale}
+			If Not pb.Image Is Nothing Then pb.Size = pb.Image.Size
+		Next
+	End Sub
+
 #Region " imp rettangolo z "
 
 
