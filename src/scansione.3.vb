@@ -564,6 +564,7 @@ Partial Public Class scansione
         ' A return of 0 means TWAIN cannot be used, and the source dialog is not shown.
         If EZTwain.IsAvailable() = 0 Then
             MsgBox("Impossibile accedere ai dispositivi. Non risulta installata la libreria Twain.dll")
+            base.Enabled = True
             Exit Sub
         End If
         EZTwain.SelectImageSource(Me.Handle)

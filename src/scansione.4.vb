@@ -135,7 +135,9 @@ Partial Public Class scansione
     Private Sub Button2_Click_1(sender As System.Object, e As System.EventArgs) Handles RuotaDX.Click
         If immagine.Image Is Nothing Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
-        Dim img As Bitmap = picDest.Image
+        ' Una copia: libgdiplus (Mono) corrompe la memoria girando sul posto una bitmap a 24 bit
+        ' già disegnata.
+        Dim img As Bitmap = If(picDest.Image Is Nothing, Nothing, New Bitmap(picDest.Image))
         If Not img Is Nothing Then
 
             ' RotateFlip changes this bitmap in place, and the rotated result stays in picDest for
@@ -179,7 +181,9 @@ Partial Public Class scansione
     Private Sub Button5_Click(sender As System.Object, e As System.EventArgs) Handles RuotaSx.Click
         If immagine.Image Is Nothing Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
-        Dim img As Bitmap = picDest.Image
+        ' Una copia: libgdiplus (Mono) corrompe la memoria girando sul posto una bitmap a 24 bit
+        ' già disegnata.
+        Dim img As Bitmap = If(picDest.Image Is Nothing, Nothing, New Bitmap(picDest.Image))
         If Not img Is Nothing Then
 
             img.RotateFlip(System.Drawing.RotateFlipType.Rotate270FlipNone)
