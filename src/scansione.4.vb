@@ -734,26 +734,24 @@ Xloop:
 
     ''' <summary>
     ''' Ricalcola dall'immagine non regolata quella con luminosità (-20..20), contrasto e gamma
-    ''' (20 = invariato). Il contrasto allarga o stringe i toni attorno a midratio.
+    ''' (20 = invariato): ogni livello passa per una tabella, con il contrasto attorno a midratio.
     ''' </summary>
     Private Function regolaimmagine(ByVal origine As Image, ByVal lum As Integer, ByVal contr As Integer, ByVal gamma As Integer) As Image
         If lum = 0 And contr = 20 And gamma = 20 Then Return origine
-        Dim c As Single = contr / 20
-        Dim t As Single = midratio * (1 - c) + lum / 50
-        Dim matrice As New Imaging.ColorMatrix(New Single()() { _
-            New Single() {c, 0, 0, 0, 0}, _
-            New Single() {0, c, 0, 0, 0}, _
-            New Single() {0, 0, c, 0, 0}, _
-            New Single() {0, 0, 0, 1, 0}, _
-            New Single() {t, t, t, 0, 1}})
-        Dim attributi As New Imaging.ImageAttributes()
-        attributi.SetColorMatrix(matrice)
-        attributi.SetGamma(20 / gamma)
-        Dim risultato As New Bitmap(origine.Width, origine.Height)
-        Using g As Graphics = Graphics.FromImage(risultato)
-            g.DrawImage(origine, New Rectangle(0, 0, risultato.Width, risultato.Height), 0, 0, origine.Width, origine.Height, GraphicsUnit.Pixel, attributi)
-        End Using
-        attributi.Dispose()
+        Dim tabella(255) As Byte
+        For v As Integer = 0 To 255
+            Dim livello As Double = (v / 255 - midratio) * contr / 20 + midratio + lum / 50
+            tabella(v) = CByte(255 * Math.Max(0, Math.Min(1, livello)) ^ (20 / gamma))
+        Next
+        Dim risultato As New Bitmap(origine)
+        Dim dati As Imaging.BitmapData = risultato.LockBits(New Rectangle(0, 0, risultato.Width, risultato.Height), Imaging.ImageLockMode.ReadWrite, Imaging.PixelFormat.Format32bppArgb)
+        Dim pixel(dati.Stride * dati.Height - 1) As Byte
+        Runtime.InteropServices.Marshal.Copy(dati.Scan0, pixel, 0, pixel.Length)
+        For i As Integer = 0 To pixel.Length - 1
+            If i Mod 4 <> 3 Then pixel(i) = tabella(pixel(i))
+        Next
+        Runtime.InteropServices.Marshal.Copy(pixel, 0, dati.Scan0, pixel.Length)
+        risultato.UnlockBits(dati)
         Return risultato
     End Function
 
