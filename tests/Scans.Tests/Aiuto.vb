@@ -136,7 +136,7 @@ Public Module Aiuto
     End Function
 
     ''' Avvia questo stesso eseguibile come processo figlio sullo scenario dato e ne attende la fine.
-    Public Function Figlio(ByVal scenario As String, Optional ByVal attesaMs As Integer = 30000) As Integer
+    Public Function AvviaFiglio(ByVal scenario As String, Optional ByVal attesaMs As Integer = 30000) As Integer
         Dim info As New ProcessStartInfo("mono", """" & Assembly.GetExecutingAssembly().Location & """ " & scenario) With {.UseShellExecute = False}
         Using p As Process = Process.Start(info)
             If Not p.WaitForExit(attesaMs) Then p.Kill() : Return -1

@@ -1,0 +1,62 @@
+''' L'avvio, l'uscita, la riduzione a icona e il riquadro di attesa.
+Public Class AvvioTests
+
+    <Fact>
+    Public Sub Avvio_MostraLoSplash_PoiIlFormPrincipale()
+        Dim visti As New List(Of String)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                       If Not visti.Contains(f.Name) Then visti.Add(f.Name)
+                                       If TypeOf f Is scansione AndAlso f.Visible Then f.Close()
+                                   Next
+                               End Sub
+        timer.Start()
+        GetType(scansione).Assembly.GetType("Scans.Program").GetMethod("Main").Invoke(Nothing, Nothing)
+        timer.Dispose()
+        Assert.Equal({"frmsplash", "scansione"}, visti)
+    End Sub
+
+    <Fact>
+    Public Sub Esci_TerminaIlProgramma()
+        Assert.Equal(0, AvviaFiglio("esci"))
+    End Sub
+
+    <Fact>
+    Public Sub BottoneDiChiusura_TerminaIlProgramma()
+        Assert.Equal(0, AvviaFiglio("chiudi"))
+    End Sub
+
+    <Fact>
+    Public Sub Riduci_NascondeGliAltriForm()
+        Dim f As New scansione()
+        Dim altro As New Form With {.Name = "altro"}
+        f.Show()
+        altro.Show()
+        Try
+            Sistema(f, &HF020)
+            Assert.False(altro.Visible)
+            Assert.False(f.IsDisposed)
+        Finally
+            altro.Dispose()
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub InterrompiAttesa_ChiudeIlRiquadroERidaIlPannello()
+        Dim f As New scansione()
+        f.Show()
+        Try
+            Dim attesa As GroupBox = Ctl(Of GroupBox)(f, "attesa2")
+            attesa.Visible = True
+            Ctl(Of Panel)(f, "base").Enabled = False
+            Ctl(Of Button)(f, "Button12").PerformClick()
+            Assert.False(attesa.Visible)
+            Assert.True(Ctl(Of Panel)(f, "base").Enabled)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+End Class
