@@ -759,14 +759,14 @@ Xloop:
         If foto.Image Is Nothing Then Exit Sub
         Dim prima As Image = foto2.Image
         foto2.Image = regolaimmagine(foto.Image, lumFoto.Value, contrFoto.Value, GammaFoto.Value)
-        If Not prima Is Nothing AndAlso Not prima Is foto.Image AndAlso Not prima Is foto2.Image Then prima.Dispose()
+        If Not prima Is Nothing AndAlso Not prima Is foto.Image Then prima.Dispose()
     End Sub
 
     Private Sub regolafirma_Scroll(sender As System.Object, e As System.EventArgs) Handles LumFirma.Scroll, ContrFirma.Scroll, GammaFirma.Scroll
         If firma.Image Is Nothing Then Exit Sub
         Dim prima As Image = firma2.Image
         firma2.Image = regolaimmagine(firma.Image, LumFirma.Value, ContrFirma.Value, GammaFirma.Value)
-        If Not prima Is Nothing AndAlso Not prima Is firma.Image AndAlso Not prima Is firma2.Image Then prima.Dispose()
+        If Not prima Is Nothing AndAlso Not prima Is firma.Image Then prima.Dispose()
     End Sub
 
     Private Sub PictGomma_MouseUp(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles PictGomma.MouseUp, FirmaGomma.MouseUp
