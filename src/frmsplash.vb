@@ -23,6 +23,8 @@ Public NotInheritable Class frmsplash
             Dim sr1 As StreamReader
             sr1 = New StreamReader(MyWebClient.OpenRead(URL))
             Dim a1 = sr1.ReadToEnd()
+            ' Chiusa, la connessione torna libera per il download dell'aggiornamento.
+            sr1.Close()
             Dim b As String
             a1 = Replace(a1, ".", "")
             b = Replace(Application.ProductVersion.ToString, ".", "")

@@ -36,6 +36,7 @@ Public Class AggiornamentoTests
         Using srv As New Server()
             Dim setup As Byte() = File.ReadAllBytes(Reflection.Assembly.GetExecutingAssembly().Location)
             srv.File("/upd/setup.exe") = setup
+            srv.File("/scans/file_vers.txt") = Encoding.ASCII.GetBytes("9.9.9")
             Dim segno As String = Path.GetTempFileName()
             File.Delete(segno)
             Environment.SetEnvironmentVariable("SCANS_PROVA_SEGNO", segno)

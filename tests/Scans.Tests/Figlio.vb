@@ -18,12 +18,13 @@ Public Module Figlio
         Environment.Exit(3)
     End Sub
 
+    ''' Come all'avvio: lo splash trova la versione nuova e nell'avviso si preme DOWNLOAD.
     Private Sub Scarica()
-        Dim m As New msgeca()
-        m.Show()
-        Ctl(Of Button)(m, "btndownload").Visible = True
-        Ctl(Of Button)(m, "btndownload").PerformClick()
-        Attendi(20000)
+        ConDialoghi(Sub()
+                        Dim splash As New frmsplash()
+                        splash.Show()
+                        Attendi(20000)
+                    End Sub, Sub(m) Ctl(Of Button)(m, "btndownload").PerformClick())
     End Sub
 
     Private Sub Esci()

@@ -11,9 +11,9 @@ Public Class Server
     Private ReadOnly ascolto As New HttpListener()
 
     Public Sub New()
-        ' frmsplash apre il file della versione due volte senza chiuderlo: in un processo che lo
+        ' frmsplash lascia aperta la prima lettura del file della versione: in un processo che lo
         ' controlla più volte le connessioni finirebbero.
-        ServicePointManager.DefaultConnectionLimit = 1000
+        ServicePointManager.FindServicePoint(New Uri("http://127.0.0.1:18765/")).ConnectionLimit = 1000
         ascolto.Prefixes.Add("http://127.0.0.1:18765/")
         ascolto.Start()
         Dim t As New Threading.Thread(AddressOf Servi) With {.IsBackground = True}
