@@ -96,6 +96,7 @@ Public Class msgeca
 
     End Sub
     Private Sub BtmBack_Click(sender As Object, e As EventArgs) Handles BtmBack.Click
+        Me.Close()
         Me.Dispose()
     End Sub
 End Class
