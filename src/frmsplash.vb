@@ -13,25 +13,25 @@ Public NotInheritable Class frmsplash
 
     Private Sub frmsplash_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         Dim MyWebClient As New WebClient()
+        Dim sr1 As StreamReader = Nothing
 
         ' Any failure here, such as no network or a bad response, is ignored, so startup goes on
         ' without a notice.
         Try
 
             Dim URL As New System.Uri(If(System.Configuration.ConfigurationManager.AppSettings("UrlVersione"), "http://www.weltevo.example/scans/file_vers.txt"))
-            MyWebClient.OpenRead(URL)
-            Dim sr1 As StreamReader
-            sr1 = New StreamReader(MyWebClient.OpenRead(URL))
+            Dim flusso As Stream = MyWebClient.OpenRead(URL)
+            sr1 = New StreamReader(flusso)
             Dim a1 = sr1.ReadToEnd()
             ' Chiusa, la connessione torna libera per il download dell'aggiornamento.
             sr1.Close()
             Dim b As String
-            a1 = Replace(a1, ".", "")
-            b = Replace(Application.ProductVersion.ToString, ".", "")
-            ' Non-numeric content skips the notice; a value above Int32 range makes CInt throw,
-            ' and the Catch swallows it.
-            If IsNumeric(a1) Then
-                If CInt(a1) > CInt(b) Then
+            a1 = a1.Trim()
+            b = Application.ProductVersion.ToString
+            ' Content that is not a dotted number skips the notice; a part above Int32 range makes
+            ' Version throw, and the Catch swallows it. Versions compare part by part.
+            If IsNumeric(Replace(a1, ".", "")) Then
+                If New Version(a1) > New Version(b) Then
                     msgeca.avviso.Text = "In questo computer risulta installata la versione " + Application.ProductVersion.ToString + " di Scans ed è disponibile una nuova versione." + vbLf
                     msgeca.avviso.Text += "Cliccare sul pulsante 'DOWNLOAD' per procedere con l'aggiornamento, selezionando 'INDIETRO' sarà possibile installare l'aggiornamento successivamente."
                     msgeca.btndownload.Tag = ""
@@ -40,6 +40,9 @@ Public NotInheritable Class frmsplash
                 End If
             End If
         Catch ex As Exception
+        Finally
+            If Not sr1 Is Nothing Then sr1.Close()
+            MyWebClient.Dispose()
         End Try
 
     End Sub
@@ -59,9 +62,9 @@ Public NotInheritable Class frmsplash
             sr.Close()
             Dim a1, b As String
             ' Only the first line of the file is compared; an empty file makes Item(0) throw.
-            a1 = Replace(arr.Item(0), ".", "")
-            b = Replace(Application.ProductVersion.ToString, ".", "")
-            If CInt(a1) > CInt(b) Then
+            a1 = arr.Item(0)
+            b = Application.ProductVersion.ToString
+            If New Version(a1) > New Version(b) Then
                 msgeca.avviso.Text = "In questo computer risulta installata la versione " + Application.ProductVersion.ToString + " di Ge.C.A. Future ed è disponibile, per l'aggiornamento, la versione " + arr.Item(0).ToString + " Si raccomanda di scaricare ed installare sempre gli aggiornamenti."
                 msgeca.avviso.Text += " Per procedere con l'installazione premere il pulsante 'DOWNLOAD'"
                 msgeca.btndownload.Visible = True

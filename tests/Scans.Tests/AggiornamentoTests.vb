@@ -6,6 +6,8 @@ Public Class AggiornamentoTests
     <Theory>
     <InlineData("9.9.9", True)>
     <InlineData("1.0.0", False)>
+    <InlineData("1.1", True)>
+    <InlineData("0.9.10", False)>
     <InlineData("nuova", False)>
     <InlineData(Nothing, False)>
     Public Sub Controllo_SoloUnaVersionePiuNuovaMostraLAvvisoConDownload(ByVal versione As String, ByVal avviso As Boolean)

@@ -11,9 +11,6 @@ Public Class Server
     Private ReadOnly ascolto As New HttpListener()
 
     Public Sub New()
-        ' frmsplash lascia aperta la prima lettura del file della versione: in un processo che lo
-        ' controlla più volte le connessioni finirebbero.
-        ServicePointManager.FindServicePoint(New Uri("http://127.0.0.1:18765/")).ConnectionLimit = 1000
         ascolto.Prefixes.Add("http://127.0.0.1:18765/")
         ascolto.Start()
         Dim t As New Threading.Thread(AddressOf Servi) With {.IsBackground = True}
