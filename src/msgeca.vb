@@ -8,6 +8,7 @@ Public Class msgeca
         Dim FileName As String = System.IO.Path.GetTempFileName()
         Dim TemporaryStream As New System.IO.FileStream(FileName, _
         System.IO.FileMode.Create)
+        TemporaryStream.Close()
         Return FileName
     End Function
     Private Sub btndownload_Click(sender As Object, e As EventArgs) Handles btndownload.Click
@@ -26,8 +27,9 @@ Public Class msgeca
             MyWebClient.DownloadFileAsync(uri, fileaggiorna)
         Catch ex As Exception
             MessageBox.Show("Si è verificato un errore durante il download dell'aggiornamento. Riprovare.", "Errore Download", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            ' Avviato il download, il pannello torna attivo solo alla sua fine.
+            Me.base.Enabled = True
         End Try
-        Me.base.Enabled = True
 
     End Sub
     Private Sub MyWebClient_DownloadFileCompleted(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
@@ -55,7 +57,7 @@ Public Class msgeca
                 processoExe.Start()
                 End
             Catch
-
+                MessageBox.Show("Impossibile avviare l'installazione dell'aggiornamento.", "Errore Installazione", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             End Try
 
 
@@ -90,7 +92,7 @@ Public Class msgeca
             processoExe.Start()
             End
         Catch
-
+            MessageBox.Show("Impossibile avviare l'installazione dell'aggiornamento.", "Errore Installazione", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
 
 
