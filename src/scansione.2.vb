@@ -62,6 +62,7 @@ Partial Public Class scansione
 		Dim str As String
 		str = System.IO.Path.GetTempFileName
 		Dim X As New IO.FileStream(str, IO.FileMode.Create)
+		X.Close()
 		Return str
 	End Function
 
@@ -88,9 +89,9 @@ Partial Public Class scansione
 		' GetTempFileName returns a name ending in ".tmp", so dropping the last three characters
 		' swaps the extension, e.g. "tmp1A2B.tmp" becomes "tmp1A2B.bmp".
 		Dim Foto As String = Temporaneo.Substring(0, Temporaneo.Length - 3) & "bmp"
-		Dim FotoJ As String = Temporaneo.Substring(0, Temporaneo.Length - 3) & "jpg"  ' Modificare "jpg" con l'estensione da utilizzare in seguito
+		Dim FotoJ As String = TemporaneoJ.Substring(0, TemporaneoJ.Length - 3) & "jpg"  ' Modificare "jpg" con l'estensione da utilizzare in seguito
 		If FileExist(Foto) Then IO.File.Delete(Foto)
-		If FileExist(FotoJ) Then IO.File.Delete(Foto)
+		If FileExist(FotoJ) Then IO.File.Delete(FotoJ)
 		Windows.Forms.Application.DoEvents()
 
 		Dim RetValue As Integer
@@ -98,16 +99,20 @@ Partial Public Class scansione
 		' Temporaneo
 		Temporaneo = Temporaneo.Substring(0, Len(Temporaneo) - 4) : Temporaneo = Temporaneo & ".bmp"		' Modificare "bmp" con l'estensione da utilizzare in seguito
 
-		TemporaneoJ = TemporaneoJ.Substring(0, Len(Temporaneo) - 4) : TemporaneoJ = TemporaneoJ & ".jpg"		' Modificare "jpg" con l'estensione da utilizzare in seguito
+		TemporaneoJ = TemporaneoJ.Substring(0, Len(TemporaneoJ) - 4) : TemporaneoJ = TemporaneoJ & ".jpg"		' Modificare "jpg" con l'estensione da utilizzare in seguito
 
 		' Without a default source the preview and the stored ratios keep their previous values.
 		If EZTwain.OpenDefaultSource Then
 			RetValue = EZTwain.AcquireToFilename(Me.Handle, Temporaneo)
 			' This local exists only inside the If block; after End If, immagine again refers to
-			' the preview PictureBox used for sizing below.
-			Dim immagine As Image = Image.FromFile(Temporaneo)
+			' the preview PictureBox used for sizing below. A failed acquisition leaves no file to
+			' load, and its code is shown below.
+			If RetValue = 0 Then
+				Dim immagine As Image = Image.FromFile(Temporaneo)
 
-			immagine.Save(TemporaneoJ, System.Drawing.Imaging.ImageFormat.Jpeg)
+				immagine.Save(TemporaneoJ, System.Drawing.Imaging.ImageFormat.Jpeg)
+				immagine.Dispose()
+			End If
 		Else
 			ScansImage.Enabled = True
 			Me.ATTESA.Visible = False
@@ -163,6 +168,7 @@ Partial Public Class scansione
 
 		Dim bmp As New Bitmap(Img1, newSize)
 
+		If Not immagine.Image Is Nothing Then immagine.Image.Dispose()
 		immagine.Image = bmp
 		proporw = bmp.Width
 

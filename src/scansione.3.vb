@@ -208,12 +208,13 @@ Partial Public Class scansione
                             Me.DragRect(indexRect).Rettangolo.Height -= newPos.Y - MousePos.Y
                             If Not Me.DragRect(indexRect).Rettangolo.Height < 20 Then Me.DragRect(indexRect).Rettangolo.Y -= 0 - newPos.Y + MousePos.Y Else Me.DragRect(indexRect).Rettangolo.Height = 20
                             Me.DragRect(indexRect).Rettangolo.Width += newPos.X - MousePos.X
-                            ' The right and bottom edges have a lower limit of 1 only.
-                            Me.DragRect(indexRect).Rettangolo.Width = Math.Max(1, (Me.DragRect(indexRect).Rettangolo.Width))
+                            ' The right and bottom edges have the same lower limit of 20, so the
+                            ' crop inside the 3-pixel border never gets a size of zero or less.
+                            Me.DragRect(indexRect).Rettangolo.Width = Math.Max(20, (Me.DragRect(indexRect).Rettangolo.Width))
 
                         Case 3 ' Middle Right
                             Me.DragRect(indexRect).Rettangolo.Width += newPos.X - MousePos.X
-                            Me.DragRect(indexRect).Rettangolo.Width = Math.Max(1, (Me.DragRect(indexRect).Rettangolo.Width))
+                            Me.DragRect(indexRect).Rettangolo.Width = Math.Max(20, (Me.DragRect(indexRect).Rettangolo.Width))
 
                         Case 4 ' Bottom Right
                             ' The bottom-right handle keeps each frame's shape. The CQC frame
@@ -253,11 +254,11 @@ Partial Public Class scansione
 
                         Case 5 ' Bottom Center
                             Me.DragRect(indexRect).Rettangolo.Height += newPos.Y - MousePos.Y
-                            Me.DragRect(indexRect).Rettangolo.Height = Math.Max(1, (Me.DragRect(indexRect).Rettangolo.Height))
+                            Me.DragRect(indexRect).Rettangolo.Height = Math.Max(20, (Me.DragRect(indexRect).Rettangolo.Height))
 
                         Case 6 ' Bottom Left
                             Me.DragRect(indexRect).Rettangolo.Height += newPos.Y - MousePos.Y
-                            Me.DragRect(indexRect).Rettangolo.Height = Math.Max(1, (Me.DragRect(indexRect).Rettangolo.Height))
+                            Me.DragRect(indexRect).Rettangolo.Height = Math.Max(20, (Me.DragRect(indexRect).Rettangolo.Height))
                             Me.DragRect(indexRect).Rettangolo.Width -= newPos.X - MousePos.X
                             If Not Me.DragRect(indexRect).Rettangolo.Width < 20 Then Me.DragRect(indexRect).Rettangolo.X -= 0 - newPos.X + MousePos.X Else Me.DragRect(indexRect).Rettangolo.Width = 20
 
@@ -362,6 +363,9 @@ Partial Public Class scansione
             Me.MouseInRect = False
             Me.ActiveAdornment = -1
             indice = 0
+            ' Paint leaves in Adornments the handle of the last frame drawn: the active one's is
+            ' the one to test.
+            Call CalcAdornments(DragRect(indexRect).Rettangolo)
             For Each Adorn As RectangleF In Adornments
                 If Adorn.Contains(e.X, e.Y) Then
                     Me.MouseInRect = True

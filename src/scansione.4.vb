@@ -43,6 +43,7 @@ Partial Public Class scansione
         Dim nWidth As Integer = CInt(picx.Width * nPercent)
         Dim nHeight As Integer = CInt(picx.Height * nPercent)
         Dim img2 As Bitmap = New Bitmap(picx, New Size(nWidth, nHeight))
+        If Not immagine.Image Is Nothing Then immagine.Image.Dispose()
         immagine.Image = img2
 
         proporw = img2.Width
@@ -126,11 +127,15 @@ Partial Public Class scansione
         SaveAsJpeg(pathFinale, img, quality)
     End Sub
     Public Shared Function getHeight(ByVal imgPath As String) As Integer
-        Return CType(Image.FromFile(imgPath), Bitmap).Height
+        Using img As Image = Image.FromFile(imgPath)
+            Return CType(img, Bitmap).Height
+        End Using
     End Function
 
     Public Shared Function getWidth(ByVal imgPath As String) As Integer
-        Return CType(Image.FromFile(imgPath), Bitmap).Width
+        Using img As Image = Image.FromFile(imgPath)
+            Return CType(img, Bitmap).Width
+        End Using
     End Function
     Private Sub Button2_Click_1(sender As System.Object, e As System.EventArgs) Handles RuotaDX.Click
         If immagine.Image Is Nothing Then Exit Sub
@@ -143,6 +148,7 @@ Partial Public Class scansione
             ' RotateFlip changes this bitmap in place, and the rotated result stays in picDest for
             ' later steps.
             img.RotateFlip(System.Drawing.RotateFlipType.Rotate90FlipNone)
+            picDest.Image.Dispose()
             picDest.Image = img
         End If
 
@@ -153,6 +159,7 @@ Partial Public Class scansione
         Dim nWidth As Integer = CInt(picw.Width * nPercent)
         Dim nHeight As Integer = CInt(picw.Height * nPercent)
         Dim img2 As Bitmap = New Bitmap(picw, New Size(nWidth, nHeight))
+        If Not immagine.Image Is Nothing Then immagine.Image.Dispose()
         immagine.Image = img2
         proporw = img2.Width
         proporh = img2.Height
@@ -187,6 +194,7 @@ Partial Public Class scansione
         If Not img Is Nothing Then
 
             img.RotateFlip(System.Drawing.RotateFlipType.Rotate270FlipNone)
+            picDest.Image.Dispose()
             picDest.Image = img
         End If
 
@@ -197,6 +205,7 @@ Partial Public Class scansione
         Dim nWidth As Integer = CInt(picx.Width * nPercent)
         Dim nHeight As Integer = CInt(picx.Height * nPercent)
         Dim img2 As Bitmap = New Bitmap(picx, New Size(nWidth, nHeight))
+        If Not immagine.Image Is Nothing Then immagine.Image.Dispose()
         immagine.Image = img2
 
         proporw = img2.Width
@@ -275,7 +284,7 @@ Partial Public Class scansione
         End If
         ' The OK prefix is matched in any case and returned as "OK" followed by the rest of the
         ' text, so "ok;123" becomes "OK;123".
-        If messret.Substring(0, 2).ToUpper = "OK" Then
+        If Mid(messret, 1, 2).ToUpper = "OK" Then
             leggitrasmwsfot = "OK" & messret.Substring(2)
         Else
             msgeca.avviso.Text = messret
@@ -376,6 +385,7 @@ Partial Public Class scansione
         Dim nWidth As Integer = CInt(picw.Width * nPercent)
         Dim nHeight As Integer = CInt(picw.Height * nPercent)
         Dim img2 As Bitmap = New Bitmap(picw, New Size(nWidth, nHeight))
+        If Not immagine.Image Is Nothing Then immagine.Image.Dispose()
         immagine.Image = img2
         proporw = img2.Width
         proporh = img2.Height
@@ -468,6 +478,7 @@ gestErr:
         Dim nWidth As Integer = CInt(picw.Width * nPercent)
         Dim nHeight As Integer = CInt(picw.Height * nPercent)
         Dim img2 As Bitmap = New Bitmap(picw, New Size(nWidth, nHeight))
+        If Not immagine.Image Is Nothing Then immagine.Image.Dispose()
         immagine.Image = img2
         proporw = img2.Width
         proporh = img2.Height
