@@ -445,7 +445,7 @@ Partial Public Class scansione
         GommaFI.Checked = False
     End Sub
 
-    Private Sub Button4_Click(sender As System.Object, e As System.EventArgs) Handles SaveFoto.Click
+    Private Sub SaveFoto_Click(sender As System.Object, e As System.EventArgs) Handles SaveFoto.Click
         ' Quality starts at 100 and drops by 2 on each retry: 100, 98, 96 and so on.
         Dim Qual As Integer = 100
         ' FotoCQC2.Visible decides whether the licence photo or the CQC photo is saved.

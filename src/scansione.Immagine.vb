@@ -137,7 +137,7 @@ Partial Public Class scansione
             Return CType(img, Bitmap).Width
         End Using
     End Function
-    Private Sub Button2_Click_1(sender As System.Object, e As System.EventArgs) Handles RuotaDX.Click
+    Private Sub RuotaDX_Click(sender As System.Object, e As System.EventArgs) Handles RuotaDX.Click
         If immagine.Image Is Nothing Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
         ' Una copia: libgdiplus (Mono) corrompe la memoria girando sul posto una bitmap a 24 bit
@@ -185,7 +185,7 @@ Partial Public Class scansione
         Me.Cursor = Cursors.Arrow
     End Sub
 
-    Private Sub Button5_Click(sender As System.Object, e As System.EventArgs) Handles RuotaSx.Click
+    Private Sub RuotaSx_Click(sender As System.Object, e As System.EventArgs) Handles RuotaSx.Click
         If immagine.Image Is Nothing Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
         ' Una copia: libgdiplus (Mono) corrompe la memoria girando sul posto una bitmap a 24 bit
@@ -312,7 +312,7 @@ Partial Public Class scansione
             Return Nothing
         End Try
     End Function
-    Private Sub Button7_Click(sender As System.Object, e As System.EventArgs) Handles btnIncldx.Click
+    Private Sub btnIncldx_Click(sender As System.Object, e As System.EventArgs) Handles btnIncldx.Click
         If immagine.Image Is Nothing Then Exit Sub
         On Error GoTo gestErr
         Me.Cursor = Cursors.WaitCursor
@@ -411,7 +411,7 @@ gestErr:
 
     End Sub
 
-    Private Sub Button6_Click(sender As System.Object, e As System.EventArgs) Handles btnInclsx.Click
+    Private Sub btnInclsx_Click(sender As System.Object, e As System.EventArgs) Handles btnInclsx.Click
         If immagine.Image Is Nothing Then Exit Sub
         On Error GoTo gestErr
         Me.Cursor = Cursors.WaitCursor
@@ -512,7 +512,7 @@ gestErr:
 
     End Sub
 
-    Private Sub Button4_Click_1(sender As System.Object, e As System.EventArgs) Handles Button4.Click
+    Private Sub Button4_Click(sender As System.Object, e As System.EventArgs) Handles Button4.Click
         Dim quality As Integer = 100
 
         If firma2.Image Is Nothing Then Exit Sub
