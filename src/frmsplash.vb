@@ -27,12 +27,12 @@ Public NotInheritable Class frmsplash
             sr1.Close()
             Dim b As String
             a1 = a1.Trim()
-            b = Application.ProductVersion.ToString
+            b = Application.ProductVersion
             ' Content that is not a dotted number skips the notice; a part above Int32 range makes
             ' Version throw, and the Catch swallows it. Versions compare part by part.
             If IsNumeric(Replace(a1, ".", "")) Then
                 If New Version(a1) > New Version(b) Then
-                    msgeca.avviso.Text = "In questo computer risulta installata la versione " + Application.ProductVersion.ToString + " di Scans ed è disponibile una nuova versione." + vbLf
+                    msgeca.avviso.Text = "In questo computer risulta installata la versione " + Application.ProductVersion + " di Scans ed è disponibile una nuova versione." + vbLf
                     msgeca.avviso.Text += "Cliccare sul pulsante 'DOWNLOAD' per procedere con l'aggiornamento, selezionando 'INDIETRO' sarà possibile installare l'aggiornamento successivamente."
                     msgeca.btndownload.Tag = ""
                     msgeca.btndownload.Visible = True
@@ -63,9 +63,9 @@ Public NotInheritable Class frmsplash
             Dim a1, b As String
             ' Only the first line of the file is compared; an empty file makes Item(0) throw.
             a1 = arr.Item(0)
-            b = Application.ProductVersion.ToString
+            b = Application.ProductVersion
             If New Version(a1) > New Version(b) Then
-                msgeca.avviso.Text = "In questo computer risulta installata la versione " + Application.ProductVersion.ToString + " di Ge.C.A. Future ed è disponibile, per l'aggiornamento, la versione " + arr.Item(0).ToString + " Si raccomanda di scaricare ed installare sempre gli aggiornamenti."
+                msgeca.avviso.Text = "In questo computer risulta installata la versione " + Application.ProductVersion + " di Ge.C.A. Future ed è disponibile, per l'aggiornamento, la versione " + arr.Item(0).ToString + " Si raccomanda di scaricare ed installare sempre gli aggiornamenti."
                 msgeca.avviso.Text += " Per procedere con l'installazione premere il pulsante 'DOWNLOAD'"
                 msgeca.btndownload.Visible = True
                 msgeca.ShowDialog()

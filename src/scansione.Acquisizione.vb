@@ -70,7 +70,7 @@ Partial Public Class scansione
 
 	Public Function FileExist(ByVal FileName As String) As Boolean
 		Dim fso As Object = CreateObject("Scripting.FileSystemObject")
-		FileExist = IIf(fso.FileExists(FileName), 1, 0)
+		FileExist = fso.FileExists(FileName)
 	End Function
 
 	Private Sub ScansImage_Click(sender As Object, e As EventArgs) Handles ScansImage.Click
@@ -127,7 +127,7 @@ Partial Public Class scansione
 		' 0 se tutto ok
 
 		' Visualizzare un messaggio su errori
-		If RetValue <> CType(0, Integer) Then
+		If RetValue <> 0 Then
 			' Every nonzero code leaves before the preview loads; for -1 the scanner library shows
 			' its own message.
 			Select Case RetValue
@@ -158,8 +158,8 @@ Partial Public Class scansione
 
 		Dim Img1 As Bitmap = originale.Image
 
-		Dim ratioX As Double = CDbl(immagine.Size.Width) / CDbl(Img1.Width)
-		Dim ratioY As Double = CDbl(immagine.Size.Height) / CDbl(Img1.Height)
+		Dim ratioX As Double = immagine.Size.Width / Img1.Width
+		Dim ratioY As Double = immagine.Size.Height / Img1.Height
 		' Taking the smaller ratio keeps the aspect and fits both sides, e.g. box 300x400 and scan
 		' 2480x3508 give 0.114 and a 283x400 preview.
 		Dim ratio As Double = Math.Min(ratioX, ratioY)
@@ -187,7 +187,7 @@ Partial Public Class scansione
 
 		Exit Sub
 L0:
-		MsgBox(Err.Description.ToString)
+		MsgBox(Err.Description)
 		ScansImage.Enabled = True
 		Me.ATTESA.Visible = False
 		Me.base.Enabled = True

@@ -10,8 +10,6 @@ Imports System.Windows.Forms
 Imports System.Drawing.Design
 Imports System.Drawing.Imaging.PixelFormat
 Imports System.Drawing
-Imports Scans.MicrosoftCode
-Imports DynamicDataPortal
 
 Partial Public Class scansione
     Inherits System.Windows.Forms.Form
@@ -94,13 +92,10 @@ Partial Public Class scansione
                                 Dim CropArea As New Rectangle(recleffo, rectopfo, recwidfo, recheifo)
                                 Dim destin As New Rectangle(0, 0, recwidfo, recheifo)
                                 gCrop.DrawImage(picDest.Image, destin, CropArea, GraphicsUnit.Pixel)
-                                CropArea = Nothing
-                                destin = Nothing
                             End Using
                             ' The "si" labels record that a crop exists; MouseUp reads them to
                             ' decide which edit panels to show.
                             cqcpresa.Text = "si"
-                            gCrop.Dispose()
                             If FOTOcqc.Image Is Nothing Then
                             Else : FOTOcqc.Image.Dispose()
                             End If
@@ -112,7 +107,6 @@ Partial Public Class scansione
                             Else : FotoCQC2.Image.Dispose()
                             End If
                             FotoCQC2.Image = bmpCrop
-                            bmpCrop = Nothing
                         End If
                         If indexRect = 1 Then
                             rectopfo = (Me.DragRect(1).Rettangolo.Top + 3) * cofw
@@ -127,11 +121,8 @@ Partial Public Class scansione
                                 Dim CropArea As New Rectangle(recleffo, rectopfo, recwidfo, recheifo)
                                 Dim destin As New Rectangle(0, 0, recwidfo, recheifo)
                                 gCrop.DrawImage(picDest.Image, destin, CropArea, GraphicsUnit.Pixel)
-                                CropArea = Nothing
-                                destin = Nothing
                             End Using
                             fotopresa.Text = "si"
-                            gCrop.Dispose()
                             If foto.Image Is Nothing Then
                             Else : foto.Image.Dispose()
                             End If
@@ -146,7 +137,6 @@ Partial Public Class scansione
                             End If
                             fotoPrimaGomma.Image = bmpCrop
                             Call mettidefault(1)
-                            bmpCrop = Nothing
                         End If
                         If indexRect = 0 Then
                             rectopfi = (Me.DragRect(0).Rettangolo.Top + 3) * cofw
@@ -162,7 +152,6 @@ Partial Public Class scansione
                                 gCrop.DrawImage(picDest.Image, destin, CropArea, GraphicsUnit.Pixel)
                             End Using
                             firmapresa.Text = "si"
-                            gCrop.Dispose()
                             If firma.Image Is Nothing Then
                             Else : firma.Image.Dispose()
                             End If
@@ -176,7 +165,6 @@ Partial Public Class scansione
                             End If
                             firmaprimagomma.Image = bmpCrop
                             Call mettidefault(2)
-                            bmpCrop = Nothing
                         End If
                     End If
                 End If
@@ -222,7 +210,7 @@ Partial Public Class scansione
                             ' 400.
                             If indexRect = 2 Then ' FOTO cqc
                                 Me.DragRect(indexRect).Rettangolo.Width += newPos.X - MousePos.X
-                                Me.DragRect(indexRect).Rettangolo.Height += (newPos.X - MousePos.X) * 1
+                                Me.DragRect(indexRect).Rettangolo.Height += (newPos.X - MousePos.X)
                                 Me.DragRect(indexRect).Rettangolo.Width = Math.Max(50, (Me.DragRect(indexRect).Rettangolo.Width))
                                 Me.DragRect(indexRect).Rettangolo.Height = Math.Max(50, (Me.DragRect(indexRect).Rettangolo.Height))
                                 Me.DragRect(indexRect).Rettangolo.Width = Math.Min(400, (Me.DragRect(indexRect).Rettangolo.Width))
@@ -281,10 +269,7 @@ Partial Public Class scansione
                             Dim CropArea As New Rectangle(recleffo, rectopfo, recwidfo, recheifo)
                             Dim destin As New Rectangle(0, 0, recwidfo, recheifo)
                             gCrop.DrawImage(picDest.Image, destin, CropArea, GraphicsUnit.Pixel)
-                            CropArea = Nothing
-                            destin = Nothing
                         End Using
-                        gCrop.Dispose()
                         If FOTOcqc.Image Is Nothing Then
                         Else : FOTOcqc.Image.Dispose()
                         End If
@@ -293,7 +278,6 @@ Partial Public Class scansione
                         Else : FotoCQC2.Image.Dispose()
                         End If
                         FotoCQC2.Image = bmpCrop
-                        bmpCrop = Nothing
                     End If
 
 
@@ -309,17 +293,13 @@ Partial Public Class scansione
                             Dim CropArea As New Rectangle(recleffo, rectopfo, recwidfo, recheifo)
                             Dim destin As New Rectangle(0, 0, recwidfo, recheifo)
                             gCrop.DrawImage(picDest.Image, destin, CropArea, GraphicsUnit.Pixel)
-                            CropArea = Nothing
-                            destin = Nothing
                         End Using
-                        gCrop.Dispose()
                         foto.Image.Dispose()
                         foto.Image = bmpCrop
                         foto2.Image.Dispose()
                         foto2.Image = bmpCrop
                         fotoPrimaGomma.Image.Dispose()
                         fotoPrimaGomma.Image = bmpCrop
-                        bmpCrop = Nothing
                     End If
                     If indexRect = 0 And (Not cofw = Nothing) Then
                         rectopfi = (Me.DragRect(0).Rettangolo.Top + 3) * cofw
@@ -333,17 +313,13 @@ Partial Public Class scansione
                             Dim CropArea As New Rectangle(recleffi, rectopfi, recwidfi, recheifi)
                             Dim destin As New Rectangle(0, 0, recwidfi, recheifi)
                             gCrop.DrawImage(picDest.Image, destin, CropArea, GraphicsUnit.Pixel)
-                            CropArea = Nothing
-                            CropArea = Nothing
                         End Using
-                        gCrop.Dispose()
                         firma.Image.Dispose()
                         firma.Image = bmpCrop
                         firma2.Image.Dispose()
                         firma2.Image = bmpCrop
                         firmaprimagomma.Image.Dispose()
                         firmaprimagomma.Image = bmpCrop
-                        bmpCrop = Nothing
                     End If
                     ' MousePos is moved to the current pointer only after a step is applied, so
                     ' the next delta counts from here.

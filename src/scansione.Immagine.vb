@@ -11,8 +11,6 @@ Partial Public Class scansione
             .Filter = "Immagini|*.jpeg;*.jpg;*.bmp;*.png;*.tif;*.tiff|" &
                      "Tutti i files|*.*"
             If .ShowDialog() = DialogResult.OK Then
-                Dim str As String
-                str = .FileName
                 ' imgload is set before the load is attempted, so it is already 1 even if the file
                 ' turns out not to be an image.
                 imgload = 1
@@ -128,13 +126,13 @@ Partial Public Class scansione
     End Sub
     Public Shared Function getHeight(ByVal imgPath As String) As Integer
         Using img As Image = Image.FromFile(imgPath)
-            Return CType(img, Bitmap).Height
+            Return img.Height
         End Using
     End Function
 
     Public Shared Function getWidth(ByVal imgPath As String) As Integer
         Using img As Image = Image.FromFile(imgPath)
-            Return CType(img, Bitmap).Width
+            Return img.Width
         End Using
     End Function
     Private Sub RuotaDX_Click(sender As System.Object, e As System.EventArgs) Handles RuotaDX.Click
@@ -407,7 +405,7 @@ Partial Public Class scansione
         Exit Sub
 gestErr:
         Me.Cursor = Cursors.Arrow
-        MsgBox("Errore durante l'operazione :" & Microsoft.VisualBasic.ChrW(10) & Err.Description.ToString)
+        MsgBox("Errore durante l'operazione :" & vbLf & Err.Description)
 
     End Sub
 
@@ -500,7 +498,7 @@ gestErr:
         Exit Sub
 gestErr:
         Me.Cursor = Cursors.Arrow
-        MsgBox("Errore durante l'operazione :" & Microsoft.VisualBasic.ChrW(10) & Err.Description.ToString)
+        MsgBox("Errore durante l'operazione :" & vbLf & Err.Description)
 
     End Sub
 
@@ -673,7 +671,6 @@ Xloop:
             Using g
                 g.DrawImage(foto2.Image, 0, 0, 400, 480)
             End Using
-            g.Dispose()
             PictGomma.Image = bmpCorrente
             ' The photo brush is reset to 10 each time the eraser is switched on, while the
             ' signature brush keeps the slider's current value.
@@ -695,7 +692,6 @@ Xloop:
             Using g
                 g.DrawImage(fotoPrimaGomma.Image, 0, 0, 400, 480)
             End Using
-            g.Dispose()
             fotogommata.Image = bmpCorrente2
 
         End If
@@ -710,7 +706,6 @@ Xloop:
             Using g
                 g.DrawImage(firma2.Image, 0, 0, 360, 72)
             End Using
-            g.Dispose()
             FirmaGomma.Image = bmpCorrentef
             drawWidth = CSng(dimgomfi.Value)
             drawColor = Color.White
@@ -725,7 +720,6 @@ Xloop:
             Using g
                 g.DrawImage(firmaprimagomma.Image, 0, 0, 360, 72)
             End Using
-            g.Dispose()
             firmagommata.Image = bmpCorrentef2
 
         End If
